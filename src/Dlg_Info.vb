@@ -1,0 +1,3 @@
+Public Class Dlg_Info
+    ' The OK button closes the dialog through its DialogResult.
+End Class
