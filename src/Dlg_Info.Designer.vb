@@ -40,7 +40,7 @@ Partial Class Dlg_Info
         Me.MinimizeBox = False
         Me.Name = "Dlg_Info"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.ResumeLayout(False)
 
     End Sub

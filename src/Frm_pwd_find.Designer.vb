@@ -86,7 +86,7 @@ Partial Class Frm_pwd_find
         Me.MinimizeBox = False
         Me.Name = "Frm_pwd_find"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Find Password:"
         Me.TlS.ResumeLayout(False)
         Me.TlS.PerformLayout()
