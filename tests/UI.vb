@@ -10,8 +10,8 @@ Module UI
     End Function
 
     ' Runs Act; every window that it opens is read, handed to Answer (by default none) and, when
-    ' modal and still open, closed with Answer's result (by default OK; None leaves it to the window). Returns what they said,
-    ' in order: a message box its message, a window its title.
+    ' modal and still open, closed with Answer's result (by default OK; None leaves it to the
+    ' window). Returns what they said, in order: a message box its message, a window its title.
     Public Function Run(ByVal Act As Action, Optional ByVal Answer As Func(Of Form, DialogResult) = Nothing) As List(Of String)
         Dim Said As New List(Of String)
         Dim Seen As New List(Of Form)(Application.OpenForms.Cast(Of Form)())
