@@ -26,6 +26,7 @@ Public Class Frm_config_pwd
                 TxT_PwD2.Text = TxT_PwD.Text
             End If
 
+            DrD.Close()
             CmD.Dispose()
             CmD = Nothing
             DrD = Nothing
@@ -65,11 +66,12 @@ Public Class Frm_config_pwd
         ' Encrypted only after validation, so the checks above compare the plain text.
         User_PwD = EncryptIT(User_PwD)
 
+        Dim CmD_BeginTran As OleDbCommand = Nothing, CmD_SelectROW As OleDbCommand = Nothing
         Try
 
             OpenConnection()
 
-            Dim CmD_BeginTran As OleDbCommand = New OleDbCommand("begin transaction", Conn)
+            CmD_BeginTran = New OleDbCommand("begin transaction", Conn)
             CmD_BeginTran.ExecuteNonQuery()
 
             SsQL = ""
@@ -77,7 +79,7 @@ Public Class Frm_config_pwd
             SsQL += " from config "
             SsQL += "where idn = 1 "
 
-            Dim CmD_SelectROW As OleDbCommand = New OleDbCommand(SsQL, Conn)
+            CmD_SelectROW = New OleDbCommand(SsQL, Conn)
 
             DrD = Nothing
             DrD = CmD_SelectROW.ExecuteReader
@@ -87,6 +89,8 @@ Public Class Frm_config_pwd
                 SsQL += "update config "
                 SsQL += " set pwd = ? "
                 SsQL += " where idn =" & DrD(0) & " "
+                ' Closed before the update, which runs on the same connection.
+                DrD.Close()
 
                 ' Reuses the command that opened the transaction, so the update and commit run on
                 ' the same connection.
@@ -112,6 +116,8 @@ Public Class Frm_config_pwd
             MsgBox("Record saved.", MsgBoxStyle.Information)
 
         Catch ex As Exception
+            RollBack(CmD_BeginTran)
+            If Not CmD_SelectROW Is Nothing Then CmD_SelectROW.Dispose()
             MsgBox("Unanticipated Error: " & ex.Message, MsgBoxStyle.Critical, "SAVE:")
         Finally
             DrD = Nothing

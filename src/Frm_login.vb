@@ -53,6 +53,7 @@ Public Class Frm_login
                 MsgBox("Invalid Password entered.", MsgBoxStyle.OkOnly)
             End If
 
+            DrD.Close()
             CmdA.Dispose()
             CmdA = Nothing
             DrD = Nothing

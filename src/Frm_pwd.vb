@@ -57,9 +57,8 @@ Public Class Frm_pwd
 
 
         ' SAVE INFO
+        Dim CmD As OleDb.OleDbCommand = Nothing, CmD2 As OleDb.OleDbCommand = Nothing
         Try
-
-            Dim CmD, CmD2 As OleDb.OleDbCommand
 
 
             ' OPEN CONNECTION
@@ -117,12 +116,15 @@ Public Class Frm_pwd
                 ' DrD(0) is p.idn, the first selected column. This targets the found row even when
                 ' it was matched by app while IdN was 0.
                 CmD2.Parameters.AddWithValue("@idn", DrD(0))
+                ' Closed before the update, which runs on the same connection.
+                DrD.Close()
                 CmD2.ExecuteNonQuery()
                 ' Cleared so the commit command that reuses CmD2 runs with no leftover parameters.
                 CmD2.Parameters.Clear()
 
             Else
 
+                DrD.Close()
                 SsQL = ""
                 SsQL = SsQL & "insert into pwdrem "
                 SsQL = SsQL & " (app, lgn, pwd, nts,dlf ) "
@@ -157,6 +159,8 @@ Public Class Frm_pwd
             Cmd_Refresh.PerformClick()
 
         Catch ex As Exception
+            RollBack(CmD2)
+            If Not CmD Is Nothing Then CmD.Dispose()
             MsgBox("Unanticipated Error: " & ex.Message, MsgBoxStyle.Critical, "SAVE:")
         Finally
             DrD = Nothing
@@ -180,9 +184,8 @@ Public Class Frm_pwd
 
 
         ' DELETE INFO
+        Dim CmD As OleDb.OleDbCommand = Nothing, CmD2 As OleDb.OleDbCommand = Nothing
         Try
-
-            Dim CmD, CmD2 As OleDb.OleDbCommand
 
 
             ' OPEN CONNECTION
@@ -205,6 +208,8 @@ Public Class Frm_pwd
             ' CHECK IF WE FOUND ANY RECORD
             If DrD.Read Then
 
+                ' Closed before the update, which runs on the same connection.
+                DrD.Close()
                 SsQL = ""
                 SsQL = SsQL & "update pwdrem "
                 ' Delete only sets the dlf flag and the row stays in pwdrem. A later save of the
@@ -235,6 +240,8 @@ Public Class Frm_pwd
             Cmd_Refresh.PerformClick()
 
         Catch ex As Exception
+            RollBack(CmD2)
+            If Not CmD Is Nothing Then CmD.Dispose()
             MsgBox("Unanticipated Error: " & ex.Message, MsgBoxStyle.Critical, "DELETE:")
         End Try
 
@@ -269,6 +276,7 @@ Public Class Frm_pwd
 
             End If
 
+            DrD.Close()
             DrD = Nothing
             CmD.Dispose()
             CmD = Nothing

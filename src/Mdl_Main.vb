@@ -22,6 +22,15 @@ Module Mdl_Main
         End If
     End Sub
 
+    ' Ends the transaction that Cmd began when the work in it failed, so that the next one can begin.
+    Public Sub RollBack(ByVal Cmd As OleDbCommand)
+        If Cmd Is Nothing Then Exit Sub
+        Cmd.Parameters.Clear()
+        Cmd.CommandText = "rollback transaction"
+        Cmd.ExecuteNonQuery()
+        Cmd.Dispose()
+    End Sub
+
     ' What the user typed, without the spaces around it.
     Public Function RsP(ByVal Text As String) As String
         Return Trim(Text)

@@ -26,6 +26,11 @@ Public Class Jobs
         Assert.Equal({"Record saved."}, Run(Sub() Forms.Frm_pwd.Cmd_Save.PerformClick()))
     End Sub
 
+    ' Makes each update of Table fail, as a broken constraint does, until "drop trigger refuse".
+    Private Sub RefuseUpdates(ByVal Table As String)
+        Sql("create trigger refuse before update on " & Table & " begin select raise(abort, 'refused'); end")
+    End Sub
+
     ' Logs in and opens the entry screen.
     Private Sub OpenEntries()
         LogIn("superuser")
@@ -110,6 +115,11 @@ Public Class Jobs
             Next
             Save("  mail's  ", " me ", "pw", "n")
             Assert.Equal({"", "", "", ""}, Fields())
+            ' A save whose update fails is rolled back, so the next one goes through.
+            RefuseUpdates("pwdrem")
+            .TxT_App.Text = "mail's" : .TxT_LgN.Text = "you" : .TxT_PwD.Text = "pw2"
+            Assert.StartsWith("Unanticipated Error", Run(Sub() .Cmd_Save.PerformClick()).Single())
+            Sql("drop trigger refuse")
             Save("mail's", "you", "pw2")
         End With
         Assert.Equal("mail's|you|pw2||0", Sql("select app, lgn, pwd, nts, dlf from pwdrem"))
@@ -143,6 +153,9 @@ Public Class Jobs
         Find("mail")
         Assert.Equal({"Are you sure you wish to delete this record?"}, Run(Sub() Forms.Frm_pwd.Cmd_Delete.PerformClick(), Function(F) DialogResult.No))
         Assert.Equal("0", Sql("select dlf from pwdrem"))
+        RefuseUpdates("pwdrem")
+        Assert.StartsWith("Unanticipated Error", Run(Sub() Forms.Frm_pwd.Cmd_Delete.PerformClick(), Function(F) DialogResult.Yes).Last())
+        Sql("drop trigger refuse")
         Assert.Equal({"Are you sure you wish to delete this record?", "Record deleted."}, Run(Sub() Forms.Frm_pwd.Cmd_Delete.PerformClick(), Function(F) DialogResult.Yes))
         Assert.Equal("1", Sql("select dlf from pwdrem"))
         Assert.Equal({"", "", "", ""}, Fields())
@@ -207,6 +220,10 @@ Public Class Jobs
             .TxT_PwD.Text = "new one" : .TxT_PwD2.Text = "new two"
             Assert.Equal({"Password and Retyped Password must match"}, Run(Sub() .Cmd_Save.PerformClick()))
             .TxT_PwD2.Text = "new one"
+            RefuseUpdates("config")
+            Assert.StartsWith("Unanticipated Error", Run(Sub() .Cmd_Save.PerformClick()).Single())
+            Sql("drop trigger refuse")
+            .TxT_PwD.Text = "new one" : .TxT_PwD2.Text = "new one"
             Assert.Equal({"Record saved."}, Run(Sub() .Cmd_Save.PerformClick()))
             Assert.Equal({"", ""}, {.TxT_PwD.Text, .TxT_PwD2.Text})
             .TxT_PwD.Text = "x" : .TxT_PwD2.Text = "y"
