@@ -45,8 +45,8 @@ Public Class Frm_config_pwd
 
     Private Sub Cmd_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Save.Click
         ' Both entries go through the same RsP call, so the match check compares like values.
-        Dim User_PwD As String = RsP(TxT_PwD.Text.ToString)
-        Dim User_PwD2 As String = RsP(TxT_PwD2.Text.ToString)
+        Dim User_PwD As String = RsP(TxT_PwD.Text)
+        Dim User_PwD2 As String = RsP(TxT_PwD2.Text)
 
         ' Checked before the match test, so two empty entries report "required" rather than
         ' passing as a match.

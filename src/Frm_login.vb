@@ -7,20 +7,20 @@ Imports System.Security
 Public Class Frm_login
     Private Sub Frm_login_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AppPath = System.AppDomain.CurrentDomain.BaseDirectory
-        If Strings.Right(AppPath.ToString, 1) = "\" Then
+        If Strings.Right(AppPath, 1) = "\" Then
             AppPath = Strings.Left(AppPath, Len(AppPath) - 1)
         End If
 
         Text += " " + String.Format("Version {0}", My.Application.Info.Version.ToString)
 
-        StrConn = My.Settings.ConnStrSourceA.ToString + AppPath + My.Settings.ConnStrSourceB.ToString & DecryptIT(TxT_help.Text) & ""
+        StrConn = My.Settings.ConnStrSourceA + AppPath + My.Settings.ConnStrSourceB & DecryptIT(TxT_help.Text)
 
     End Sub
 
     Private Sub cmd_login_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_login.Click
         Dim PwDIn As String = ""
 
-        PwDIn = RsP(TxT_PwD.Text.ToString)
+        PwDIn = RsP(TxT_PwD.Text)
 
         If PwDIn = "" Then
             MsgBox("Password Required. ", MsgBoxStyle.Information + MsgBoxStyle.OkOnly)
@@ -91,7 +91,7 @@ Public Class Frm_login
             SsQL += " where pwd = ? "
 
             Dim CmdA As New OleDbCommand(SsQL, Conn)
-            CmdA.Parameters.AddWithValue("@pwd", CStr(EncryptIT("superuser")))
+            CmdA.Parameters.AddWithValue("@pwd", EncryptIT("superuser"))
 
             DrD = Nothing
             DrD = CmdA.ExecuteReader()

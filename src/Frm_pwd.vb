@@ -30,11 +30,11 @@ Public Class Frm_pwd
         Dim SsApp, SsLgN, SsNts, SsPwD As String
 
         ' DECLARE AND ASSIGN VARIABLES
-        SsApp = RsP(TxT_App.Text.ToString)
+        SsApp = RsP(TxT_App.Text)
         ' The required-field checks below test the RsP results, not the raw text box values.
-        SsLgN = RsP(TxT_LgN.Text.ToString)
-        SsPwD = RsP(TxT_PwD.Text.ToString)
-        SsNts = RsP(TxT_NtS.Text.ToString)
+        SsLgN = RsP(TxT_LgN.Text)
+        SsPwD = RsP(TxT_PwD.Text)
+        SsNts = RsP(TxT_NtS.Text)
 
         ' CHECK FOR IMPORTANT FIELDS
         If SsApp = "" Then
