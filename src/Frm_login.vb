@@ -68,8 +68,8 @@ Public Class Frm_login
     End Sub
 
     Private Sub TxT_PwD_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxT_PwD.KeyPress
-        If Asc(e.KeyChar) = 13 Then
-            'PresS the Enter key
+        If e.KeyChar = ControlChars.Cr Then
+            ' Pressed the Enter key
             cmd_login.PerformClick()
         End If
     End Sub
@@ -108,14 +108,14 @@ Public Class Frm_login
                     If IsNumeric(DrDC("idncnt").ToString) Then
                         If CDbl(DrDC("idncnt").ToString) = 0 Then
                             Dlg_Info.Text = "Password:"
-                            Dlg_Info.RtB_Info.Text = "Enter your config. password. " + Chr(13) + Chr(10) + _
-                                "For first time users enter superuser as the password PLEASE CHANGE IT IMMEDIATELY AFTER LOGGING IN " + Chr(13) + Chr(10) + _
+                            Dlg_Info.RtB_Info.Text = "Enter your config. password. " + vbCrLf + _
+                                "For first time users enter superuser as the password PLEASE CHANGE IT IMMEDIATELY AFTER LOGGING IN " + vbCrLf + _
                                 "Note: This is the only password you will need to remember to access all the passwords you have stored in the application. "
                             Dlg_Info.ShowDialog()
                         Else
                             Dlg_Info.Text = "Password:"
-                            Dlg_Info.RtB_Info.Text = "Enter your config. password. " + Chr(13) + Chr(10) + _
-                                " (PLEASE REMEMBER TO CHANGE YOUR ACCESS PASSWORD IMMEDIATELY AFTER LOGGING IN) " + Chr(13) + Chr(10) + _
+                            Dlg_Info.RtB_Info.Text = "Enter your config. password. " + vbCrLf + _
+                                " (PLEASE REMEMBER TO CHANGE YOUR ACCESS PASSWORD IMMEDIATELY AFTER LOGGING IN) " + vbCrLf + _
                                 "Note: This is the only password you will need to remember to access all the passwords you have stored in the application. "
                             Dlg_Info.ShowDialog()
                         End If
@@ -126,7 +126,7 @@ Public Class Frm_login
                 CmdB.Dispose()
             Else
                 Dlg_Info.Text = "Password:"
-                Dlg_Info.RtB_Info.Text = "Enter your config. password. " + Chr(13) + Chr(10) + _
+                Dlg_Info.RtB_Info.Text = "Enter your config. password. " + vbCrLf + _
                     "Note: This is the only password you will need to remember to access all the passwords you have stored in the application. "
                 Dlg_Info.ShowDialog()
             End If

@@ -61,7 +61,7 @@ Public Class Jobs
                                  Next
                                  ' Enter in the password box logs in as the Login button does.
                                  Forms.Frm_login.TxT_PwD.Text = "superuser"
-                                 GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Forms.Frm_login.TxT_PwD, {New KeyPressEventArgs(ChrW(13))})
+                                 GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Forms.Frm_login.TxT_PwD, {New KeyPressEventArgs(ControlChars.Cr)})
                                  Return DialogResult.None
                              End If
                              Return DialogResult.OK
