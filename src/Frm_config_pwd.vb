@@ -16,7 +16,6 @@ Public Class Frm_config_pwd
 
             Dim CmD As OleDbCommand = New OleDbCommand(SsQL, Conn)
 
-            DrD = Nothing
             DrD = CmD.ExecuteReader
 
             ' With no row for idn 1, both boxes stay empty.
@@ -81,7 +80,6 @@ Public Class Frm_config_pwd
 
             CmD_SelectROW = New OleDbCommand(SsQL, Conn)
 
-            DrD = Nothing
             DrD = CmD_SelectROW.ExecuteReader
 
             If DrD.Read = True Then

@@ -18,9 +18,7 @@ Public Class Frm_login
     End Sub
 
     Private Sub cmd_login_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_login.Click
-        Dim PwDIn As String = ""
-
-        PwDIn = RsP(TxT_PwD.Text)
+        Dim PwDIn As String = RsP(TxT_PwD.Text)
 
         If PwDIn = "" Then
             MsgBox("Password Required. ", MsgBoxStyle.Information + MsgBoxStyle.OkOnly)
@@ -43,7 +41,6 @@ Public Class Frm_login
 
             Dim CmdA As New OleDbCommand(SsQL, Conn)
             CmdA.Parameters.AddWithValue("@pwd", PwDIn)
-            DrD = Nothing
             DrD = CmdA.ExecuteReader()
             Me.Cursor = Cursors.Default
             LbL_StS.Text = "..."
@@ -93,7 +90,6 @@ Public Class Frm_login
             Dim CmdA As New OleDbCommand(SsQL, Conn)
             CmdA.Parameters.AddWithValue("@pwd", EncryptIT("superuser"))
 
-            DrD = Nothing
             DrD = CmdA.ExecuteReader()
             If DrD.Read Then
                 SsQL = ""
@@ -101,9 +97,7 @@ Public Class Frm_login
                 SsQL += " from pwdrem "
 
                 Dim CmdB As New OleDbCommand(SsQL, Conn)
-                Dim DrDC As OleDbDataReader = Nothing
-
-                DrDC = CmdB.ExecuteReader()
+                Dim DrDC As OleDbDataReader = CmdB.ExecuteReader()
                 If DrDC.Read Then
                     If IsNumeric(DrDC("idncnt").ToString) Then
                         If CDbl(DrDC("idncnt").ToString) = 0 Then

@@ -88,7 +88,6 @@ Public Class Frm_pwd
             If IdN = 0 Then
                 CmD.Parameters.AddWithValue("@app", SsApp)
             End If
-            DrD = Nothing
             DrD = CmD.ExecuteReader
 
             ' CHECK IF WE FOUND ANY RECORD
@@ -202,7 +201,6 @@ Public Class Frm_pwd
             SsQL = SsQL & "where idn = " & IdN & " "
 
             CmD = New OleDb.OleDbCommand(SsQL, Conn)
-            DrD = Nothing
             DrD = CmD.ExecuteReader
 
             ' CHECK IF WE FOUND ANY RECORD
@@ -258,9 +256,7 @@ Public Class Frm_pwd
             SsQL = SsQL & " from pwdrem p "
             SsQL = SsQL & " where p.idn = " & Id
 
-            Dim CmD As OleDb.OleDbCommand
-            CmD = New OleDb.OleDbCommand(SsQL, Conn)
-            DrD = Nothing
+            Dim CmD As New OleDb.OleDbCommand(SsQL, Conn)
             DrD = CmD.ExecuteReader
 
             If DrD.Read Then
